@@ -1,0 +1,36 @@
+using System.Runtime.CompilerServices;
+using System.Collections;
+using System.Configuration.Install;
+using Microsoft.VisualBasic;
+
+namespace eNoticeInstallerClass
+{
+    public partial class eNoticeInstallerClass : System.Configuration.Install.Installer
+    {
+        private System.ComponentModel.IContainer components;
+
+        private static ArrayList __ENCList = new ArrayList();
+
+        /// <summary>
+        /// Clean up any resources being used.
+        /// </summary>
+        /// <param name="disposing"></param>
+        [System.Diagnostics.DebuggerNonUserCode]
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing && components != null)
+                components.Dispose();
+            base.Dispose(disposing);
+        }
+
+        /// <summary>
+        /// Required method for Designer support - do not modify
+        /// the contents of this method with the code editor.
+        /// </summary>
+        [System.Diagnostics.DebuggerStepThrough]
+        private void InitializeComponent()
+        {
+            this.components = new System.ComponentModel.Container();
+        }
+    }
+}
