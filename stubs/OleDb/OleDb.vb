@@ -42,9 +42,6 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly _parameters As New OleDbParameterCollection(Inner)
         Private _connection As OleDbConnection
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             Me.CommandText = cmdText
             Me.Connection = connection
