@@ -21,7 +21,7 @@ Public Class NoticeTests
 
         Assert.Equal(WindowsIdentity.GetCurrent().Name, Settings.CurrUserName)
         Assert.Equal(UnixUserInfo.GetRealUser().UserName, New UnixFileInfo(Path.Combine(DataFolder, "UMMID.xml")).OwnerUser.UserName)
-        Assert.Equal("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataFolder.Replace("/eNotice", "\eNotice") & "\MsgData.xml", Settings.MsgConnString)
+        Assert.Equal("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\eNotice\MsgData.xml", Settings.MsgConnString)
         Assert.Empty(StoreRows())
         Assert.False(notice.blnAppLoggedIn)
         Assert.True(Forms.frmPreferences.Visible)
