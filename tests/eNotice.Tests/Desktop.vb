@@ -18,7 +18,8 @@ Public MustInherit Class Desktop
     Public Const Email As String = "demo@example.com"
     Public Shared ReadOnly DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "eNotice")
     Public Shared ReadOnly ServiceData As String = Path.Combine(Path.GetTempPath(), "eNoticeTests-service.xml")
-    Private Shared service As Process
+    Public Shared ReadOnly BrowserLog As String = Path.Combine(Path.GetTempPath(), "eNoticeTests-browser.log")
+    Private Shared service As System.Diagnostics.Process
 
     Friend ReadOnly Settings As Global.eNotice.My.MySettings = Global.eNotice.My.MySettings.Default
 
@@ -31,17 +32,23 @@ Public MustInherit Class Desktop
                 File.Copy(Path.Combine(output, name), Path.Combine(Application.StartupPath, name), True)
             Next
         End If
+        ' Links go to the browser stand-in, which records them in BrowserLog.
+        Dim browser As String = Path.GetFullPath(Path.Combine(output, "..", "..", "..", "..", "..", "stubs", "browser"))
+        Environment.SetEnvironmentVariable("PATH", browser & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Environment.SetEnvironmentVariable("ENOTICE_BROWSER_LOG", BrowserLog)
         File.WriteAllText(ServiceData, "<eNoticeData />")
         Dim start As New ProcessStartInfo("mono", "eNoticeService.exe http://127.0.0.1:18731/ """ & ServiceData & """")
         start.UseShellExecute = False
         start.WorkingDirectory = output
         service = Process.Start(start)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() service.Kill()
+        ' The tests run in an application domain of their own, unloaded when they end.
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() service.Kill()
         Threading.Thread.Sleep(1500)
     End Sub
 
     Protected Sub New()
         WriteService(Notices(12))
+        File.Delete(BrowserLog)
         Directory.CreateDirectory(DataFolder)
         File.Delete(Path.Combine(DataFolder, "MsgData.xml"))
         Execute(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MsgData.sql")))

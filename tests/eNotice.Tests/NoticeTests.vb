@@ -114,13 +114,23 @@ Public Class NoticeTests
         Assert.True(Forms.frmPreferences.txtWebService.Visible)
     End Sub
 
-    ' Job 4: a click on the balloon acknowledges the current notice to the service.
+    ' Job 4: a click on the balloon acknowledges the current notice to the service and opens the
+    ' notice's link in the browser, unless a request to the link fails.
     <Fact>
-    Public Sub ClickingTheBalloonAcknowledgesTheNotice()
+    Public Sub ClickingTheBalloonAcknowledgesTheNoticeAndOpensItsLink()
+        Dim data As XElement = Notices(12)
+        data.<Notice>.First().@msgURL = "http://127.0.0.1:18731/missing"
+        data.<Notice>.Last().@msgURL = ServiceUrl
+        WriteService(data)
         Dim notice As Global.eNotice.frmNotice = StartAndPoll()
 
+        notice.showNotice(41, False)
         CallPrivate(notice, "NotifyIcon1_BalloonTipClicked", notice, EventArgs.Empty)
+        notice.ShowNoticeToolStripMenuItem.PerformClick()
+        CallPrivate(notice, "NotifyIcon1_BalloonTipClicked", notice, EventArgs.Empty)
+        Pump(Function() File.Exists(BrowserLog) AndAlso New FileInfo(BrowserLog).Length > 0, 10)
 
+        Assert.Equal({ServiceUrl}, File.ReadAllLines(BrowserLog))
         Dim acknowledged = From d In XElement.Load(ServiceData).<Delivery> Where d.@Acknowledged = "true" Select d.@msgID
         Assert.Equal({"52"}, acknowledged)
     End Sub
@@ -189,6 +199,19 @@ Public Class NoticeTests
         notice.PreferencesToolStripMenuItem.PerformClick()
         Forms.frmPreferences.btnCancel.PerformClick()
         Assert.False(Forms.frmPreferences.Visible)
+    End Sub
+
+    ' The demo account link opens its page in the browser.
+    <Fact>
+    Public Sub TheDemoAccountLinkOpensItsPage()
+        DefaultNotice().Show()
+        Dim preferences As Global.eNotice.frmPreferences = Forms.frmPreferences
+        preferences.Show()
+
+        CallPrivate(preferences, "lnklblDemoAccount_LinkClicked", preferences.lnklblDemoAccount, New LinkLabelLinkClickedEventArgs(preferences.lnklblDemoAccount.Links(0)))
+        Pump(Function() File.Exists(BrowserLog) AndAlso New FileInfo(BrowserLog).Length > 0, 10)
+
+        Assert.Equal({"http://www.poster-demo.example/CreateDemo.aspx"}, File.ReadAllLines(BrowserLog))
     End Sub
 
     <Fact>
