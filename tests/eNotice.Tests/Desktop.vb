@@ -18,7 +18,7 @@ Public MustInherit Class Desktop
     Public Const Email As String = "demo@example.com"
     Public Shared ReadOnly DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "eNotice")
     Public Shared ReadOnly ServiceData As String = Path.Combine(Path.GetTempPath(), "eNoticeTests-service.xml")
-    Public Shared ReadOnly BrowserLog As String = Path.Combine(Path.GetTempPath(), "eNoticeTests-browser.log")
+    Private Shared ReadOnly BrowserLog As String = Path.Combine(Path.GetTempPath(), "eNoticeTests-browser.log")
     Private Shared service As System.Diagnostics.Process
 
     Friend ReadOnly Settings As Global.eNotice.My.MySettings = Global.eNotice.My.MySettings.Default
@@ -151,6 +151,12 @@ Public MustInherit Class Desktop
             action()
         End Using
         Return texts
+    End Function
+
+    ''' <summary>The addresses that the browser stand-in has been asked to open, once it has been.</summary>
+    Protected Shared Function OpenedLinks() As String()
+        Pump(Function() File.Exists(BrowserLog) AndAlso New FileInfo(BrowserLog).Length > 0, 10)
+        Return File.ReadAllLines(BrowserLog)
     End Function
 
     Protected Shared Function Field(ByVal target As Object, ByVal name As String) As Object

@@ -128,9 +128,8 @@ Public Class NoticeTests
         CallPrivate(notice, "NotifyIcon1_BalloonTipClicked", notice, EventArgs.Empty)
         notice.ShowNoticeToolStripMenuItem.PerformClick()
         CallPrivate(notice, "NotifyIcon1_BalloonTipClicked", notice, EventArgs.Empty)
-        Pump(Function() File.Exists(BrowserLog) AndAlso New FileInfo(BrowserLog).Length > 0, 10)
 
-        Assert.Equal({ServiceUrl}, File.ReadAllLines(BrowserLog))
+        Assert.Equal({ServiceUrl}, OpenedLinks())
         Dim acknowledged = From d In XElement.Load(ServiceData).<Delivery> Where d.@Acknowledged = "true" Select d.@msgID
         Assert.Equal({"52"}, acknowledged)
     End Sub
@@ -209,9 +208,8 @@ Public Class NoticeTests
         preferences.Show()
 
         CallPrivate(preferences, "lnklblDemoAccount_LinkClicked", preferences.lnklblDemoAccount, New LinkLabelLinkClickedEventArgs(preferences.lnklblDemoAccount.Links(0)))
-        Pump(Function() File.Exists(BrowserLog) AndAlso New FileInfo(BrowserLog).Length > 0, 10)
 
-        Assert.Equal({"http://www.poster-demo.example/CreateDemo.aspx"}, File.ReadAllLines(BrowserLog))
+        Assert.Equal({"http://www.poster-demo.example/CreateDemo.aspx"}, OpenedLinks())
     End Sub
 
     <Fact>
