@@ -128,6 +128,8 @@ Public Class frmHistory
                 Me.TblPushMessageTableAdapter.Fill(Me.MessageDataSet.tblPushMessage, sSQL)
                 TblPushMessageDataGridView.Sort(TblPushMessageDataGridView.Columns(2), System.ComponentModel.ListSortDirection.Descending)
                 TblPushMessageDataGridView.Refresh()
+            Else
+                Me.MessageDataSet.tblPushMessage.Clear()
             End If
 
         Catch ex As Exception

@@ -77,7 +77,7 @@ Public Class frmNotice
             ' newNotice gives a positive ID only when it is newer than the stored MsgID. It gives
             ' 0 when nothing is newer and -1 on any failure.
             Dim CurrMsgID As Long = newNotice()
-            My.Settings.MsgID = CurrMsgID
+            If CurrMsgID > 0 Then My.Settings.MsgID = CurrMsgID
             My.Settings.Save()
             If CurrMsgID > 0 Then
                 Dim ds As New dsUserMaxMsgID()

@@ -95,9 +95,27 @@ Public Class NoticeTests
         Dim notice As Global.eNotice.frmNotice = DefaultNotice()
         notice.Show()
 
-        Assert.Empty(Pump(Function() Settings.MsgID = -1, 15))
+        ' Load sets CheckTime to the interval, and the poll sets it back to 0.
+        Assert.Empty(Pump(Function() CLng(Field(notice, "CheckTime")) = 0, 15))
         Assert.False(notice.blnAppLoggedIn)
         Assert.Empty(StoreRows())
+    End Sub
+
+    ' A poll that finds nothing new, or fails, keeps the current notice.
+    <Fact>
+    Public Sub APollWithNothingNewOrAFailureKeepsTheCurrentNotice()
+        Dim notice As Global.eNotice.frmNotice = StartAndPoll()
+        ' Two ticks of the one-second timer reach CheckUpdatesAfter (2): the next poll.
+        CallPrivate(notice, "Timer1_Tick", notice, EventArgs.Empty)
+        CallPrivate(notice, "Timer1_Tick", notice, EventArgs.Empty)
+        Assert.Equal(52L, Settings.MsgID)
+
+        Settings.Password = "wrong"
+        CallPrivate(notice, "Timer1_Tick", notice, EventArgs.Empty)
+        CallPrivate(notice, "Timer1_Tick", notice, EventArgs.Empty)
+        Assert.False(notice.blnAppLoggedIn)
+        notice.ShowNoticeToolStripMenuItem.PerformClick()
+        Assert.Equal("Notice 12", Field(notice, "sHeading"))
     End Sub
 
     ' An address the client cannot use opens the "Unable to reach server" box once, then Preferences.
@@ -184,6 +202,7 @@ Public Class NoticeTests
         Assert.True(preferences.txtWebService.Visible)
 
         preferences.txtEmail.Text = "office@example.com"
+        preferences.txtPassword.Text = "office"
         preferences.txtHide.Text = "10"
         preferences.txtUpdates.Text = "961"
         Assert.Equal({"Invalid Seconds Data You can only enter between 2 to 960."}, WhileModal(Sub() preferences.btnOK.PerformClick()))
@@ -191,7 +210,9 @@ Public Class NoticeTests
 
         preferences.txtUpdates.Text = "960"
         Assert.Empty(WhileModal(Sub() preferences.btnOK.PerformClick()))
-        Assert.Equal({"office@example.com", "10", "960"}, {Settings.Email, CStr(Settings.AutoHideAfter), CStr(Settings.CheckUpdatesAfter)})
+        Assert.Equal({"office@example.com", "office", "10", "960"}, {Settings.Email, Settings.Password, CStr(Settings.AutoHideAfter), CStr(Settings.CheckUpdatesAfter)})
+        ' What the settings file holds of the password, reloaded from it, is not the password itself.
+        Assert.NotEqual("office", CStr(Settings.PropertyValues("Password").SerializedValue))
         Assert.False(preferences.Visible)
         Assert.False(notice.frmPrefWantToReLoadMe)
 

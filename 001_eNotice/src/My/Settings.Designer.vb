@@ -130,10 +130,15 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
         Public Property Password() As String
             Get
-                Return CType(Me("Password"),String)
+                ' Saved protected for the current user; the empty default, or a password saved before it was protected, reads as it is.
+                Try
+                    Return Global.System.Text.Encoding.UTF8.GetString(Global.System.Security.Cryptography.ProtectedData.Unprotect(Global.System.Convert.FromBase64String(CType(Me("Password"),String)), Nothing, Global.System.Security.Cryptography.DataProtectionScope.CurrentUser))
+                Catch ex As Global.System.Exception
+                    Return CType(Me("Password"),String)
+                End Try
             End Get
             Set
-                Me("Password") = value
+                Me("Password") = Global.System.Convert.ToBase64String(Global.System.Security.Cryptography.ProtectedData.Protect(Global.System.Text.Encoding.UTF8.GetBytes(value), Nothing, Global.System.Security.Cryptography.DataProtectionScope.CurrentUser))
             End Set
         End Property
         
