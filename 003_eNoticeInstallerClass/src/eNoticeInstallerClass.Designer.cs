@@ -1,15 +1,11 @@
 using System.Runtime.CompilerServices;
-using System.Collections;
 using System.Configuration.Install;
-using Microsoft.VisualBasic;
 
 namespace eNoticeInstallerClass
 {
     public partial class eNoticeInstallerClass : System.Configuration.Install.Installer
     {
         private System.ComponentModel.IContainer components;
-
-        private static ArrayList __ENCList = new ArrayList();
 
         /// <summary>
         /// Clean up any resources being used.
