@@ -34,15 +34,14 @@ Public Class frmHistory
     Private Sub btnSynchronize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSynchronize.Click
 
         Dim sqlDelete As OleDbCommand
-        Dim dt As DataSet
+        Dim ds As DataSet
         Dim ws As WSeNotice.eNotice
         Dim iMsgNo As Long
         Dim dtMsgDataTime As Date
         Try
             ws = New WSeNotice.eNotice
             ws.Url = My.Settings.WSeNotice
-            dt = New DataSet
-            dt = ws.SyncMessage(My.Settings.Email, My.Settings.Password)
+            ds = ws.SyncMessage(My.Settings.Email, My.Settings.Password)
             ws.Dispose()
 
             If SqlConn.State <> ConnectionState.Open Then
@@ -56,24 +55,24 @@ Public Class frmHistory
             sqlDelete.ExecuteNonQuery()
             SqlConn.Close()
 
-            If dt.Tables.Count > 0 Then
-                If dt.Tables(0).Rows.Count > 0 Then
+            If ds.Tables.Count > 0 Then
+                If ds.Tables(0).Rows.Count > 0 Then
 
 
-                    For iMsgNo = 0 To dt.Tables(0).Rows.Count - 1
+                    For iMsgNo = 0 To ds.Tables(0).Rows.Count - 1
 
-                        dtMsgDataTime = dt.Tables(0).Rows(iMsgNo).Item("msgDateTime")
+                        dtMsgDataTime = ds.Tables(0).Rows(iMsgNo).Item("msgDateTime")
 
 
                         '-----------------------------------------------------------------------------------
 
                         Dim sUniqueID As String
-                        sUniqueID = dt.Tables(0).Rows(iMsgNo).Item("UniqueMsgID")
+                        sUniqueID = ds.Tables(0).Rows(iMsgNo).Item("UniqueMsgID")
 
                         Dim iUserID As Integer
                         ' Column 0 of the server row is the sender's user ID, which is looked up
                         ' to get the sender's email.
-                        iUserID = dt.Tables(0).Rows(iMsgNo).Item(0)
+                        iUserID = ds.Tables(0).Rows(iMsgNo).Item(0)
 
                         Dim iMsgID As Integer
                         Dim ws1 As New WSeNotice.eNotice
@@ -86,9 +85,9 @@ Public Class frmHistory
                         ws1.Dispose()
 
                         Dim sToEmail As String = My.Settings.Email
-                        Dim sHeader As String = dt.Tables(0).Rows(iMsgNo).Item("msgHeader")
-                        Dim sMessage As String = dt.Tables(0).Rows(iMsgNo).Item("msgDescription")
-                        Dim sURL As String = dt.Tables(0).Rows(iMsgNo).Item("msgURL")
+                        Dim sHeader As String = ds.Tables(0).Rows(iMsgNo).Item("msgHeader")
+                        Dim sMessage As String = ds.Tables(0).Rows(iMsgNo).Item("msgDescription")
+                        Dim sURL As String = ds.Tables(0).Rows(iMsgNo).Item("msgURL")
 
 
                         '-----------------------------------------------------------------------------------
@@ -98,24 +97,24 @@ Public Class frmHistory
                         If SqlConn.State <> ConnectionState.Open Then
                             SqlConn.Open()
                         End If
-                        Dim Read As OleDbDataReader
-                        Read = selectMessage.ExecuteReader
+                        Dim messageReader As OleDbDataReader
+                        messageReader = selectMessage.ExecuteReader
                         ' A row is inserted only if this msgID is not already stored for this
                         ' user, so repeated IDs in one server result are skipped.
-                        If Read.Read Then
+                        If messageReader.Read Then
                         Else
-                            Dim sSQL As New OleDbCommand("INSERT INTO tblPushMessage (msgID,FromUser,ToUser,msgDataTime,msgHeader,msgDescription,msgURL) VALUES (" & iMsgID & ",?,?,?,?,?,?)", SqlConn)
-                            sSQL.Parameters.AddWithValue("@FromUser", If(sFromEmail, ""))
-                            sSQL.Parameters.AddWithValue("@ToUser", If(sToEmail, ""))
-                            sSQL.Parameters.Add("@msgDataTime", OleDbType.Date).Value = dtMsgDataTime
-                            sSQL.Parameters.AddWithValue("@msgHeader", If(sHeader, ""))
-                            sSQL.Parameters.AddWithValue("@msgDescription", If(sMessage, ""))
-                            sSQL.Parameters.AddWithValue("@msgURL", If(sURL, ""))
-                            sSQL.ExecuteNonQuery()
+                            Dim insertMessage As New OleDbCommand("INSERT INTO tblPushMessage (msgID,FromUser,ToUser,msgDataTime,msgHeader,msgDescription,msgURL) VALUES (" & iMsgID & ",?,?,?,?,?,?)", SqlConn)
+                            insertMessage.Parameters.AddWithValue("@FromUser", If(sFromEmail, ""))
+                            insertMessage.Parameters.AddWithValue("@ToUser", If(sToEmail, ""))
+                            insertMessage.Parameters.Add("@msgDataTime", OleDbType.Date).Value = dtMsgDataTime
+                            insertMessage.Parameters.AddWithValue("@msgHeader", If(sHeader, ""))
+                            insertMessage.Parameters.AddWithValue("@msgDescription", If(sMessage, ""))
+                            insertMessage.Parameters.AddWithValue("@msgURL", If(sURL, ""))
+                            insertMessage.ExecuteNonQuery()
 
 
                         End If
-                        Read.Close()
+                        messageReader.Close()
                         ' The connection is closed after each message and reopened at the top of
                         ' the next one.
                         SqlConn.Close()

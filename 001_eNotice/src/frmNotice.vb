@@ -21,9 +21,9 @@ Public Class frmNotice
         ' SetPer.exe runs only when the Windows user differs from the saved one. Load waits for it
         ' to exit before touching the data files.
         If My.Settings.CurrUserName <> WindowsIdentity.GetCurrent().Name Then
-            Dim sb As Process = Process.Start(Application.StartupPath & "\SetPer.exe")
-            sb.WaitForExit()
-            sb.Close()
+            Dim setPerProcess As Process = Process.Start(Application.StartupPath & "\SetPer.exe")
+            setPerProcess.WaitForExit()
+            setPerProcess.Close()
             My.Settings.CurrUserName = WindowsIdentity.GetCurrent().Name
             My.Settings.Save()
         End If
@@ -171,10 +171,10 @@ Public Class frmNotice
             ' A user seen for the first time gets a row seeded with the current MsgID. Columns are
             ' written by position, so UserName must stay first and MaxMsgID second.
             If Not bUsrFnd Then
-                Dim dtck As DataRow = ummID.Tables(0).NewRow()
-                dtck(0) = My.Settings.Email
-                dtck(1) = My.Settings.MsgID
-                ummID.Tables(0).Rows.Add(dtck)
+                Dim newUserRow As DataRow = ummID.Tables(0).NewRow()
+                newUserRow(0) = My.Settings.Email
+                newUserRow(1) = My.Settings.MsgID
+                ummID.Tables(0).Rows.Add(newUserRow)
             End If
             ummID.WriteXml(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\eNotice\UMMID.xml")
 
@@ -334,7 +334,7 @@ Public Class frmNotice
         Try
             Dim WSeNotice As New WSeNotice.eNotice
             WSeNotice.Url = My.Settings.WSeNotice
-            Dim bRet As Boolean = WSeNotice.AckMessage(My.Settings.Email, My.Settings.Password, My.Settings.MsgID)
+            WSeNotice.AckMessage(My.Settings.Email, My.Settings.Password, My.Settings.MsgID)
         Catch ex As Exception
         End Try
     End Sub
