@@ -4,7 +4,7 @@
 # the web service stand-in on 127.0.0.1:8731, the browser stand-in first on PATH, then eNotice.
 set -eu
 here=$(cd "$(dirname "$0")" && pwd)
-out=$here/001_eNotice/src/bin/Debug/net48
+out=$here/eNotice/bin/Debug/net48
 store=/usr/share/eNotice
 mkdir -p "$store"
 [ -f "$store/MsgData.xml" ] || sqlite3 "$store/MsgData.xml" < "$out/MsgData.sql"
