@@ -14,7 +14,7 @@ Public Class HistoryTests
         Return history
     End Function
 
-    ' Job 7: Show History in the tray menu opens the user's notices, newest first.
+    ' Show History in the tray menu opens the user's notices, newest first.
     <Fact>
     Public Sub ShowHistoryListsTheUsersNoticesNewestFirst()
         Dim notice As Global.eNotice.frmNotice = StartAndPoll()

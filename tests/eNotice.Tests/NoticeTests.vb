@@ -6,7 +6,7 @@ Imports Xunit
 Public Class NoticeTests
     Inherits Desktop
 
-    ' Job 1: a new Windows user runs SetPer first; the store is emptied; the first start opens
+    ' A new Windows user runs SetPer first; the store is emptied; the first start opens
     ' Preferences with the web service path.
     <Fact>
     Public Sub FirstStartRunsSetPerEmptiesTheStoreAndOpensPreferencesWithTheServicePath()
@@ -29,7 +29,7 @@ Public Class NoticeTests
         Assert.Equal(ServiceUrl, Forms.frmPreferences.txtWebService.Text)
     End Sub
 
-    ' Job 3: a poll stores the new notices, moves UMMID.xml on and shows the newest in a balloon.
+    ' A poll stores the new notices, moves UMMID.xml on and shows the newest in a balloon.
     <Fact>
     Public Sub APollStoresNewNoticesAndShowsTheNewest()
         Dim notice As Global.eNotice.frmNotice = StartAndPoll()
@@ -132,7 +132,7 @@ Public Class NoticeTests
         Assert.True(Forms.frmPreferences.txtWebService.Visible)
     End Sub
 
-    ' Job 4: a click on the balloon acknowledges the current notice to the service and opens the
+    ' A click on the balloon acknowledges the current notice to the service and opens the
     ' notice's link in the browser, unless a request to the link fails.
     <Fact>
     Public Sub ClickingTheBalloonAcknowledgesTheNoticeAndOpensItsLink()
@@ -152,7 +152,7 @@ Public Class NoticeTests
         Assert.Equal({"52"}, acknowledged)
     End Sub
 
-    ' Job 5: a left click on the icon and Show Notice show the current notice.
+    ' A left click on the icon and Show Notice show the current notice.
     <Fact>
     Public Sub ShowNoticeAndALeftClickShowTheCurrentNotice()
         Dim notice As Global.eNotice.frmNotice = StartAndPoll()
@@ -167,7 +167,7 @@ Public Class NoticeTests
         Assert.Equal("Notice 12", Field(notice, "sHeading"))
     End Sub
 
-    ' Job 6: the context menu lists the ten newest notices; a click on one shows it. Show History
+    ' The context menu lists the ten newest notices; a click on one shows it. Show History
     ' is enabled only when logged in.
     <Fact>
     Public Sub TheHistoryMenuListsTheTenNewestNotices()
@@ -188,7 +188,7 @@ Public Class NoticeTests
         Assert.Equal("Notice 3", Field(notice, "sHeading"))
     End Sub
 
-    ' Job 2: Preferences shows the settings, refuses seconds outside 2 to 960, saves valid ones and
+    ' Preferences shows the settings, refuses seconds outside 2 to 960, saves valid ones and
     ' reloads frmNotice; Advance shows and hides the service path; Cancel closes.
     <Fact>
     Public Sub PreferencesShowsChecksAndSavesTheSettings()
